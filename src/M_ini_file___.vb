@@ -1,4 +1,7 @@
 Module M_ini_file暗号化
+    Public enc_ok, dec_ok, enc_fok, p_match As Boolean
+    Public ini_data, EC_da, EC_da_out As String
+    Public Const sKey_or As String = "ExactKey"
 
     'INIデータを暗号化してファイルに書き込む
     Public Sub EncryptFile_b(ByVal sOutputFilename As String, ByVal sKey As String)
@@ -63,7 +66,7 @@ L0:
                 Dim head_da As String()
                 Dim head_line As String = sr.ReadLine()
                 head_da = head_line.Split(","c)
-                If head_da(0) = sSecretKey Then
+                If head_da(0) = passw_sSecretKey Then
                     p_match = True
                 Else
                     p_match = False
@@ -82,7 +85,7 @@ L0:
 
     Public Sub putia()
         On Error Resume Next
-        EncryptFile_b(System.Windows.Forms.Application.StartupPath & "\" & My.Application.Info.AssemblyName & "_dec.ini", sSecretKey)
+        EncryptFile_b(System.Windows.Forms.Application.StartupPath & "\" & My.Application.Info.AssemblyName & "_dec.ini", passw_sSecretKey)
     End Sub
 
     Public Sub getia()
