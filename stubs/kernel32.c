@@ -19,18 +19,18 @@ static char *path_of(const char *name)
 }
 
 /* The whole file, or NULL when it can't be read. */
-static char *read_all(const char *path, long *len)
+static char *read_all(const char *path)
 {
     FILE *f = fopen(path, "rb");
     char *buf;
+    long len;
     if (!f)
         return NULL;
     fseek(f, 0, SEEK_END);
-    *len = ftell(f);
+    len = ftell(f);
     fseek(f, 0, SEEK_SET);
-    buf = malloc(*len + 1);
-    *len = (long)fread(buf, 1, *len, f);
-    buf[*len] = 0;
+    buf = malloc(len + 1);
+    buf[fread(buf, 1, len, f)] = 0;
     fclose(f);
     return buf;
 }
@@ -91,14 +91,14 @@ static const char *find(const char *buf, const char *section, const char *key,
 int GetPrivateProfileStringA(const char *app, const char *key, const char *def,
                              char *ret, int size, const char *file)
 {
-    char *path = path_of(file);
-    long len;
-    char *buf = read_all(path, &len);
+    char *path, *buf;
     const char *v = NULL, *line, *line_end, *sec_end;
     size_t n = 0;
-    free(path);
     if (size <= 0)
         return 0;
+    path = path_of(file);
+    buf = read_all(path);
+    free(path);
     if (buf)
         v = find(buf, app, key, &line, &line_end, &sec_end, &n);
     if (!v) {
@@ -116,8 +116,7 @@ int GetPrivateProfileStringA(const char *app, const char *key, const char *def,
 int WritePrivateProfileStringA(const char *app, const char *key, const char *value, const char *file)
 {
     char *path = path_of(file);
-    long len = 0;
-    char *buf = read_all(path, &len);
+    char *buf = read_all(path);
     const char *line, *line_end, *sec_end, *head, *tail;
     size_t vn;
     int found;
