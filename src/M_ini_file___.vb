@@ -18,8 +18,7 @@ Module M_ini_file暗号化
         desencrypt = des_p.CreateEncryptor()
         cryptostream = New System.Security.Cryptography.CryptoStream(fsEncrypted, desencrypt, System.Security.Cryptography.CryptoStreamMode.Write)
         '先頭行にキーを付加
-        ini_data = sKey & ",reserved1,reserved2" & System.Environment.NewLine & ini_data
-        bytearrayinput = System.Text.Encoding.GetEncoding(65001).GetBytes(ini_data)
+        bytearrayinput = System.Text.Encoding.GetEncoding(65001).GetBytes(sKey & ",reserved1,reserved2" & System.Environment.NewLine & ini_data)
         cryptostream.Write(bytearrayinput, 0, bytearrayinput.Length)
         cryptostream.Close()
         fsEncrypted.Close()
@@ -66,7 +65,7 @@ L0:
                 Dim head_da As String()
                 Dim head_line As String = sr.ReadLine()
                 head_da = head_line.Split(","c)
-                If head_da(0) = passw_sSecretKey Then
+                If String.Join(",", head_da, 0, head_da.Length - 2) = passw_sSecretKey Then
                     p_match = True
                 Else
                     p_match = False
@@ -79,6 +78,7 @@ L0:
         Exit Sub
 L0:
         On Error Resume Next
+        fsread.Close()
         Debug.Print("Error! DecryptFile") ' **************
         EC_da = ""
     End Sub

@@ -36,8 +36,9 @@ Public Class SettingsTests
         Assert.False(enc_fok)
 
         Dim text = "a=1" & Environment.NewLine & "b=二" & Environment.NewLine
-        passw_sSecretKey = "key1"
+        passw_sSecretKey = "key,1"
         ini_data = text
+        putia()
         putia()
         Assert.True(enc_ok)
         ini_data = ""
