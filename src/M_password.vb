@@ -53,7 +53,7 @@ L0:
     Public Sub passw_chk()
         On Error GoTo L0
         ' *** パスワードのチェック ****
-        If passw_chk_function("123") Then
+        If passw_chk_function(geti("passw_chk")) Then
             Emsg_t = "パスワード 問合せ　okを受取"
             Call Exact_msgbox()
 

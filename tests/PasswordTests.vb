@@ -22,10 +22,11 @@ Public Class PasswordTests
     End Sub
 
     <Fact>
-    Sub Check_against_123()
-        Drive(Sub() Click(Function(m) m.B_passw_chk), Enter("123"), Press(1), Press(1))
+    Sub Check_against_the_setting()
+        puti("passw_chk", "456")
+        Drive(Sub() Click(Function(m) m.B_passw_chk), Enter("456"), Press(1), Press(1))
         Assert.Equal({"パスワード ok", "パスワード 問合せ　okを受取"}, Shown)
-        Drive(Sub() Click(Function(m) m.B_passw_chk), Enter("124"), Press(1), Press(1))
+        Drive(Sub() Click(Function(m) m.B_passw_chk), Enter("123"), Press(1), Press(1))
         Assert.Equal({"パスワード NG", "パスワード 問合せ　NGを受取"}, Shown)
     End Sub
 
