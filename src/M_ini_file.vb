@@ -3,12 +3,11 @@ Module M_ini_file
     Declare Function GetPrivateProfileString Lib "KERNEL32.DLL" Alias "GetPrivateProfileStringA" (ByVal lpAppName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
 
     Public Function GetIni(ByVal ApName As String, ByVal KeyName As String, ByVal Defaults As String, ByVal Filename As String) As String
-        Dim Res As Integer
         Dim Ret As String
         '文字列を格納するバッファを確保
         Ret = Space(255)
         '設定値を取得
-        Res = GetPrivateProfileString(ApName, KeyName, Defaults, Ret, Len(Ret), Filename)
+        GetPrivateProfileString(ApName, KeyName, Defaults, Ret, Len(Ret), Filename)
         'Return 変数に値を返す
         Return Left(Ret, InStr(Ret, Chr(0)) - 1)
     End Function

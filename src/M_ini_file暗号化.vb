@@ -18,7 +18,7 @@ Module M_ini_file暗号化
         desencrypt = des_p.CreateEncryptor()
         cryptostream = New System.Security.Cryptography.CryptoStream(fsEncrypted, desencrypt, System.Security.Cryptography.CryptoStreamMode.Write)
         '先頭行にキーを付加
-        bytearrayinput = System.Text.Encoding.GetEncoding(65001).GetBytes(sKey & ",reserved1,reserved2" & System.Environment.NewLine & ini_data)
+        bytearrayinput = System.Text.Encoding.UTF8.GetBytes(sKey & ",reserved1,reserved2" & System.Environment.NewLine & ini_data)
         cryptostream.Write(bytearrayinput, 0, bytearrayinput.Length)
         cryptostream.Close()
         fsEncrypted.Close()

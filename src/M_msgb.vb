@@ -52,9 +52,8 @@ L0:
     End Sub
     Public Sub nomal_msgbox()
         On Error GoTo L3
-        Dim msg1_title As String = Emsg_t
         Dim m_title, m_text1 As String
-        Dim m_da() As String = msg1_title.Split(","c)
+        Dim m_da() As String = Emsg_t.Split(","c)
         m_text1 = Nothing
         m_title = Nothing
         For i As Integer = 0 To UBound(m_da)
